@@ -35,6 +35,7 @@ Public Class Form1
 
         ' This runs even when the master was never started, and its result is ignored.
         I87123_ShutdownMaster(SLOT)
+        uart_Close(PORT)
 
     End Sub
 
@@ -207,7 +208,7 @@ Public Class Form1
     Private Sub Btn_PDORemote_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_PDORemote.Click
         Dim COBID As UInt16
         Dim Str As String
-        Dim i As UInt16
+        Dim i As Integer
         Dim Len As Byte
         Dim xData(8) As Byte
 
@@ -231,7 +232,7 @@ Public Class Form1
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim xData(8) As Byte
-        Dim i As UInt16
+        Dim i As Integer
         Dim ID, Len As Byte
         Dim Str As String
         Dim Result As UInt16

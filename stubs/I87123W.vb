@@ -64,7 +64,7 @@ Namespace I87123W_Net
         Public Shared Function I87123_PDOWrite(ByVal slot As Byte, ByVal cobId As UInt16, ByVal mode As Byte, ByVal len As Byte, ByVal data() As Byte, ByVal blockMode As Byte) As UInt16
             Dim m As Master = StartedMaster(slot)
             If m Is Nothing Then Return MasterNotStarted
-            If len = 0 Or len > 8 Or cobId > &H7FF Then Return ArgumentOutOfRange
+            If len > 8 Or cobId > &H7FF Then Return ArgumentOutOfRange
             Dim rxPdo As Integer = cobId >> 8
             If rxPdo >= 2 And rxPdo <= 5 And m.Nodes.Contains(CByte(cobId And &HFF)) Then
                 Dim txPdo As UInt16 = cobId - &H80

@@ -119,6 +119,14 @@ Public Class Form1Tests
         Assert.Matches("^PDO Write Error, = [1-9][0-9]*$", messages(0))
         Assert.Matches("^PDO Remote Error, = [1-9][0-9]*$", messages(1))
         Assert.Empty(Lines)
+
+        ' The node itself sends a TxPDO with no data bytes.
+        I87123W_Net.I87123W.I87123_PDOWrite(0, &H201, 0, 0, New Byte(8) {}, 1)
+        Pump(1000, Function() Lines.Count > 0)
+        form.Text_COBID.Text = "181"
+        form.Btn_PDORemote.PerformClick()
+        Assert.Equal({"181: : Get TxPDO", "181: : Remote OK"}, Lines)
+        Assert.Equal(2, messages.Count)
     End Sub
 
     <Fact>
