@@ -246,7 +246,7 @@ Public Class Form1
         If Result = 0 And ID = 1 Then
             Str = (&H180 + NODE).ToString("X") + ": "
             ' With Len 0 the loop runs 0 To -1 and lists no data bytes.
-            For i = 0 To CInt(Len) - 1
+            For i = 0 To Len - 1
                 Str = Str + xData(i).ToString("X2") + " "
             Next
             Str = Str + ": Get TxPDO"
@@ -257,7 +257,7 @@ Public Class Form1
 
         If Result = 0 And ID = 1 Then
             Str = (&H280 + NODE).ToString("X") + ": "
-            For i = 0 To CInt(Len) - 1
+            For i = 0 To Len - 1
                 Str = Str + xData(i).ToString("X2") + " "
             Next
             Str = Str + ": Get TxPDO"
@@ -268,7 +268,7 @@ Public Class Form1
 
         If Result = 0 And ID = 1 Then
             Str = (&H380 + NODE).ToString("X") + ": "
-            For i = 0 To CInt(Len) - 1
+            For i = 0 To Len - 1
                 Str = Str + xData(i).ToString("X2") + " "
             Next
             Str = Str + ": Get TxPDO"
@@ -279,7 +279,7 @@ Public Class Form1
 
         If Result = 0 And ID = 1 Then
             Str = (&H480 + NODE).ToString("X") + ": "
-            For i = 0 To CInt(Len) - 1
+            For i = 0 To Len - 1
                 Str = Str + xData(i).ToString("X2") + " "
             Next
             Str = Str + ": Get TxPDO"
