@@ -160,8 +160,8 @@ Public Class Form1
 
     Private Sub Check_Is_Hex(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Text_D1.KeyPress, Text_D2.KeyPress, Text_D3.KeyPress, Text_D0.KeyPress, Text_D4.KeyPress, Text_D5.KeyPress, Text_D6.KeyPress, Text_D7.KeyPress, Text_COBID.KeyPress
 
-        ' Only hex digits and backspace (code 8) get through, and every other key is swallowed.
-        If Not ("1234567890ABEDCFabcdef".IndexOf(e.KeyChar) <> -1 Or Convert.ToInt16(e.KeyChar) = 8) Then
+        ' Only hex digits and backspace get through, and every other key is swallowed.
+        If Not ("1234567890ABCDEFabcdef".IndexOf(e.KeyChar) <> -1 Or e.KeyChar = ControlChars.Back) Then
             e.Handled = True
         End If
 
